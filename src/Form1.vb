@@ -1,0 +1,25 @@
+Imports System.Windows.Forms
+Imports System.Runtime.InteropServices
+
+Public Class MelroLiaRichTextBox
+    Inherits RichTextBox
+    <DllImport("kernel32.dll", EntryPoint:="LoadLibrary", CharSet:=CharSet.Auto)> _
+    Public Shared Function LoadLibrary(ByVal lpFileName As String) As IntPtr
+    End Function
+    Protected Overrides ReadOnly Property CreateParams() As CreateParams
+        Get
+            Dim cp As CreateParams = MyBase.CreateParams
+            ' Loading msftedit.dll registers the RICHEDIT50W window class; if loading fails, the
+            ' base control's class and styles stay unchanged.
+            If LoadLibrary("msftedit.dll") <> IntPtr.Zero Then
+                cp.ExStyle = cp.ExStyle Or &H20
+                cp.ClassName = "RICHEDIT50W"
+            End If
+            Return cp
+        End Get
+    End Property
+End Class
+
+Public Class Form1
+
+End Class

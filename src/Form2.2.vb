@@ -1,0 +1,6 @@
+Imports System.Threading
+
+Partial Public Class Form2
+    Inherits Form
+
+End Class
