@@ -401,7 +401,7 @@ Partial Public Class Form2
                 End If
             Next
             '==Sprawdzanie czy i-ty element określoa NIEOBSŁĘGIWANY cad (tj. element do usunięcia z Array NAZW CADów)
-            If toRemove = 0 Then glbCorrCadArr.addToArr(i)
+            If toRemove = 0 Then glbCorrCadArr.addToArr({i})
         Next
 
     End Sub

@@ -343,6 +343,18 @@ Partial Public Class Form2
         End If
     End Sub
 
+    Private Sub lblTabInstVer_Click(sender As Object, e As EventArgs)
+        hidEnableTestView()
+    End Sub
+
+    Private Sub lnkWwwGekon_Click(sender As Object, e As EventArgs)
+        System.Diagnostics.Process.Start(sender.Text)
+    End Sub
+
+    Private Sub lnkWwwWarAn_Click(sender As Object, e As EventArgs)
+        System.Diagnostics.Process.Start(sender.Text)
+    End Sub
+
     Private Sub wwwLnkClicked()
         System.Diagnostics.Process.Start("www.installer-home.example")
     End Sub

@@ -106,9 +106,9 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Byte[].
         '''</summary>
-        Friend ReadOnly Property SelriBex_instalacja_bez_użycia_Programu_Instalacyjnego() As Byte()
+        Friend ReadOnly Property GekOn_instalacja_bez_użycia_Programu_Instalacyjnego() As Byte()
             Get
-                Dim obj As Object = ResourceManager.GetObject("SelriBex_instalacja_bez_użycia_Programu_Instalacyjnego", resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject("GekOn_instalacja_bez_użycia_Programu_Instalacyjnego", resourceCulture)
                 Return CType(obj, Byte())
             End Get
         End Property
@@ -116,18 +116,18 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized string.
         '''</summary>
-        Friend ReadOnly Property SelriBex_Licence_PL() As String
+        Friend ReadOnly Property GekOn_Licence_PL() As String
             Get
-                Return ResourceManager.GetString("SelriBex_Licence_PL", resourceCulture)
+                Return ResourceManager.GetString("GekOn_Licence_PL", resourceCulture)
             End Get
         End Property
 
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property SelriBex_WarAnbground_v1() As System.Drawing.Bitmap
+        Friend ReadOnly Property GekOn_WarAnbground_v1() As System.Drawing.Bitmap
             Get
-                Dim obj As Object = ResourceManager.GetObject("SelriBex_WarAnbground_v1", resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject("GekOn_WarAnbground_v1", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
