@@ -269,7 +269,7 @@ Partial Public Class Form2
                             End If
                             addDebugStr(dbgForm, vbTab & "Czy EXE znaleziony?: " & cadProfilesSubPathArr)
 
-                            If cadProfilesSubPathArr > 0 Then
+                            If cadProfilesSubPathArr <> -1 Then
                                 ' The next slot is one past the end of glbCadProductNameArr. Every
                                 ' array below is grown with ReDim Preserve to this same index, so
                                 ' one index names the same CAD in all of them. A new per-CAD array

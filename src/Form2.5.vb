@@ -32,9 +32,12 @@ Partial Public Class Form2
         Try
             ' Opens the key writable, and creates it when OpenSubKey returns Nothing, so a missing
             ' key path is not an error.
-            Dim rKey As RegistryKey = regMainKeyToChangeObj.OpenSubKey(regToChangeInfoArr(0), True)
+            ' A trailing "\" is dropped: Mono's registry keeps a key opened with it apart from the same
+            ' key opened without it, and later reads would not see the values written there.
+            Dim regKeyPath As String = CStr(regToChangeInfoArr(0)).TrimEnd("\"c)
+            Dim rKey As RegistryKey = regMainKeyToChangeObj.OpenSubKey(regKeyPath, True)
             If rKey Is Nothing Then
-                rKey = regMainKeyToChangeObj.CreateSubKey(regToChangeInfoArr(0))
+                rKey = regMainKeyToChangeObj.CreateSubKey(regKeyPath)
             End If
             ' A regValType other than STRING, DWORD or BYTE writes nothing but still returns "ok".
             Select Case regValType

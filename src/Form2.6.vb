@@ -11,7 +11,7 @@ Partial Public Class Form2
 
     '-- jeśli wybrano zmianę stron sprawdza że jest zaznaczona co najmniej jedna wersja CADa 
 
-    Private Sub lbl_cad7_twoCAD_Click(sender As Object, e As EventArgs) Handles lbl_cad6_twoCAD.Click
+    Private Sub lbl_cad7_twoCAD_Click(sender As Object, e As EventArgs) Handles lbl_cad7_twoCAD.Click
         checkObjStatus(cb_cad7_twoCAD)
         getAcVerTwoCad(cb_cad7_twoCAD)
     End Sub
@@ -37,7 +37,7 @@ Partial Public Class Form2
     Private Sub cb_cad6_twoCAD_CheckedChanged(sender As Object, e As EventArgs) Handles cb_cad6_twoCAD.CheckedChanged
         getAcVerTwoCad(cb_cad6_twoCAD)
     End Sub
-    Private Sub cb_cad7_twoCAD_CheckedChanged(sender As Object, e As EventArgs) Handles cb_cad6_twoCAD.CheckedChanged
+    Private Sub cb_cad7_twoCAD_CheckedChanged(sender As Object, e As EventArgs) Handles cb_cad7_twoCAD.CheckedChanged
         getAcVerTwoCad(cb_cad7_twoCAD)
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class Form2
                 '--- ustalanie rodzaju CADa i w związku z tym nazwy folderu z plikami PC3/PC5 dla danej wersji CADa:
                 Dim filterFileExten As String
                 Dim plotFldrNaz As String
-                Dim copyPcxInAddSoft As String
+                Dim copyPcxInAddSoft As String = ""
 
                 ' cbStatusVal is always True at this point, so each Case is tested as a condition
                 ' and the first name test that holds is taken. The order of the branches therefore
@@ -220,7 +220,7 @@ Partial Public Class Form2
 
                 For y = 0 To UBound(trustedPaStrArr)
 
-                    If (Not InStr(trustedPaStrArr(y), "MelroLia") And Not InStr(trustedPaStrArr(y), "SUPPORT")) Then
+                    If InStr(trustedPaStrArr(y), "MelroLia") = 0 And InStr(trustedPaStrArr(y), "SUPPORT") = 0 Then
                         ' Each kept entry is put in front of the ones before it, so the old
                         ' entries end up in reverse order: a;b;c gives c;b;a;.
                         PathRegOldStoc = (trustedPaStrArr(y) & ";") & PathRegOldStoc

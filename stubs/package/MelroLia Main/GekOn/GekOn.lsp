@@ -1,0 +1,1 @@
+;; GekOn - sample

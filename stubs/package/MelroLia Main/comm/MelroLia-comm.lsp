@@ -1,0 +1,1 @@
+;; MelroLia comm - sample
