@@ -6,6 +6,11 @@ Public Class MelroLiaRichTextBox
     <DllImport("kernel32.dll", EntryPoint:="LoadLibrary", CharSet:=CharSet.Auto)> _
     Public Shared Function LoadLibrary(ByVal lpFileName As String) As IntPtr
     End Function
+    ' Under Mono a rich text box rebuilds its text when its window is made, which drops the formatting
+    ' set while its page was still hidden; making the window at once keeps it.
+    Public Sub New()
+        CreateHandle()
+    End Sub
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
             Dim cp As CreateParams = MyBase.CreateParams

@@ -125,3 +125,14 @@ Friend Module Wizard
         Return w.mainTabLabel.SelectedTab.Name
     End Function
 End Module
+
+Friend Module Clicks
+    ''' <summary>Raises Click on a control that has no PerformClick (labels, pictures, links), as a mouse click does.</summary>
+    Sub ClickOn(c As Control)
+        Try
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Sub
+End Module
