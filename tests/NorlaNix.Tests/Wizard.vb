@@ -106,12 +106,16 @@ Friend Module Wizard
 
     ''' <summary>Picks a folder in the open FolderBrowserDialog and confirms it, as a user does.</summary>
     Function PickFolder(f As Form, folder As String) As Boolean
-        Dim tree As Control = f.Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "FolderBrowserTreeView")
+        Dim tree As Control = Descendants(f).FirstOrDefault(Function(c) c.GetType().Name = "FolderBrowserTreeView")
         If tree Is Nothing Then Return False
         Dim dialog As Object = tree.GetType().GetField("parentDialog", Any).GetValue(tree)
         dialog.GetType().GetMethod("OnClickOKButton", Any).Invoke(dialog, {Nothing, EventArgs.Empty})
         dialog.GetType().GetField("selectedPath", Any).SetValue(dialog, folder)
         Return True
+    End Function
+
+    Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(child) {child}.Concat(Descendants(child)))
     End Function
 
     ''' <summary>From the intro page through the accepted licence, as a user clicks.</summary>
