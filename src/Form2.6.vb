@@ -91,7 +91,7 @@ Partial Public Class Form2
 
         ' CreateDirectory does nothing when the folder already exists, so running the step again
         ' is harmless.
-        If glbIsMelroLiaToInstall Then My.Computer.FileSystem.CreateDirectory(GLBsetCnfFldrPath & "\AidCADout")
+        If glbIsMelroLiaToInstall Then My.Computer.FileSystem.CreateDirectory(glbFullCnfFldrPath)
         '==================================================================================
 
         If GLBtestReleaseTrg = False Then Delay(8) '-------------------------------  !!! DLA TESTÓW

@@ -11,9 +11,10 @@ Public Class frmMoveDirErr
     End Sub
 
     Private Sub btn_Exit_errFrm_Click(sender As Object, e As EventArgs) Handles btn_Exit_errFrm.Click
-        ' The first click only warns; a second click quits the installer.
+        ' The first click only warns; a second click quits the installer at once (Application.Exit would
+        ' return here and let the backup loop open this dialog again on a closed wizard).
         If glbExitBtnClicked Then
-            Application.Exit()
+            End
         Else
             glbExitBtnClicked = True
             lbl_info_errFrm.Text = "Powtórne kliknięcie PRZERWIJ INSTALACJĘ spowoduje zamknięcie Instalatora."
