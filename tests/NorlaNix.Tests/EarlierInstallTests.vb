@@ -50,10 +50,13 @@ Public Class EarlierInstallTests
         Directory.CreateDirectory(Installed("GekOn", "qAddOns"))
         File.WriteAllText(Installed("GekOn", "qAddOns", "moj.lsp"), "(princ)")
 
-        Run("3", NewPackage(),
+        Dim pkg As String = NewPackage()
+        Run("3", pkg,
             Sub(w)
                 AcceptLicence(w)
                 Assert.Equal("TabChoseAction", Page(w))
+                Assert.Equal(Pl("String121") & vbNewLine & "▪ PDFCreator [1.7.3], " & Pl("String91") & "." & vbNewLine & Pl("String13"), w.lbl_addExtApps_ChoseAction.Text)
+                w.btn_addExtApps_ChoseAction.PerformClick()
                 Assert.Equal(Pl("String20") & " WarAn i GekOn", w.lbl_updateMelroLia_choseAction.Text)
                 Assert.True(w.rb_updateMelroLia_choseAction.Enabled)
                 Assert.True(w.cb_saveCnfFile_choseAction.Checked)
@@ -66,6 +69,8 @@ Public Class EarlierInstallTests
                 Assert.Equal("TabAddExtApps", Page(w))
             End Sub)
 
+        Threading.Thread.Sleep(500)
+        Assert.Equal("started with: pl-PL", File.ReadAllText(Path.Combine(pkg, "extApps-Installer.log")).Trim())
         Dim backup As String = Assert.Single(Backups(pack))
         Assert.True(File.Exists(Path.Combine(backup, "oldWarAn", "konfig", "bloki_SSW.txt")))
         Dim warAn As String() = File.ReadAllLines(warAnConfig)
@@ -112,6 +117,21 @@ Public Class EarlierInstallTests
             End Sub)
         Assert.Contains("[MelroLia START]", File.ReadAllText(startFile))
         Assert.StartsWith(";; MelroLia FirstRun (fas)", File.ReadAllText(Installed("comm", "MelroLia-FirstRun.fas")))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateIsGreyedWhenAModuleCannotBeFound()
+        File.Delete(Installed("GekOn", "konfig", "GekOn-Config.txt"))
+        Run("3", NewPackage(),
+            Sub(w)
+                AcceptLicence(w)
+                Assert.Equal("TabChoseAction", Page(w))
+                Assert.False(w.rb_updateMelroLia_choseAction.Enabled)
+                Assert.False(w.cb_saveCnfFile_choseAction.Enabled)
+                Assert.Equal(Drawing.Color.DarkGray, w.lbl_updateMelroLia_choseAction.ForeColor)
+                Assert.Equal(Pl("String22") & vbNewLine & Pl("String23") & vbNewLine & Pl("String24"), w.ToolTip1.GetToolTip(w.lbl_updateMelroLia_choseAction))
+                Assert.True(w.rb_cleanInstal_choseAction.Checked)
+            End Sub)
     End Sub
 
     <Fact>
