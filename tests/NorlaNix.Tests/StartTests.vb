@@ -39,6 +39,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub FooterLinksOpenTheirOwnAddresses()
+        Dim pkg As String = NewPackage()
+        ' Mono opens no web address, but it starts an executable of that name: each one records its start.
+        For Each address As String In {"www.one.example", "www.two.example"}
+            File.WriteAllText(Path.Combine(pkg, address), "#!/bin/sh" & vbLf & "basename $0 >> opened.log" & vbLf)
+            Diagnostics.Process.Start("chmod", "+x """ & Path.Combine(pkg, address) & """").WaitForExit()
+        Next
+        Run("1", pkg,
+            Sub(w)
+                For Each link In w.Tab_0_Intro.Controls.OfType(Of LinkLabel)().Where(Function(l) l.Name.EndsWith("_noResize"))
+                    ClickOn(link)
+                Next
+            End Sub)
+        Threading.Thread.Sleep(500)
+        Assert.Equal({"www.one.example", "www.two.example"}, File.ReadAllLines(Path.Combine(pkg, "opened.log")).OrderBy(Function(l) l))
+    End Sub
+
+    <Fact>
     Public Sub DebugWindowClosesWithItsButton()
         Dim debug As New Form1
         debug.Show()
