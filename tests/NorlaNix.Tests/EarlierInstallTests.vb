@@ -14,10 +14,7 @@ Public Class EarlierInstallTests
         ' The first install: module 3, both modules, into target.
         Run("3", NewPackage(),
             Sub(w)
-                AcceptLicence(w)
-                w.btn_oneCAD_Next.PerformClick()
-                Answer = Function(f) PickFolder(f, target)
-                w.btn_ChoseFldr_setFldr.PerformClick()
+                PickInstallFolder(w, target)
                 w.btn_setFldr_Next.PerformClick()
                 w.cb_WarAn_choosePack.Checked = True
                 w.cb_GeekOn_choosePack.Checked = True

@@ -120,10 +120,7 @@ Public Class InstallTests
         RegisterCad("AutoCAD", "2020", cads)
         Run("2", NewPackage(),
             Sub(w)
-                AcceptLicence(w)
-                w.btn_oneCAD_Next.PerformClick()
-                Answer = Function(f) PickFolder(f, target)
-                w.btn_ChoseFldr_setFldr.PerformClick()
+                PickInstallFolder(w, target)
                 w.btn_setFldr_Next.PerformClick()
                 w.btn_setCnfData_Next.PerformClick()
                 w.btn_Confirm_Next.PerformClick()
@@ -181,10 +178,7 @@ Public Class InstallTests
         RegisterCad("AutoCAD", "2020", cads)
         Run("1", NewPackage(),
             Sub(w)
-                AcceptLicence(w)
-                w.btn_oneCAD_Next.PerformClick()
-                Answer = Function(f) PickFolder(f, target)
-                w.btn_ChoseFldr_setFldr.PerformClick()
+                PickInstallFolder(w, target)
                 w.btn_setFldr_Next.PerformClick()
                 Assert.Equal(target & "\AidCADout", w.lbl_fldrPath_setCnfData.Text)
 
@@ -219,10 +213,7 @@ Public Class InstallTests
                 For Each page As TabPage In w.mainTabLabel.TabPages
                     Assert.Equal("BETA", page.Controls("lbl_" & page.Name & "_Beta_noResize").Text)
                 Next
-                AcceptLicence(w)
-                w.btn_oneCAD_Next.PerformClick()
-                Answer = Function(f) PickFolder(f, target)
-                w.btn_ChoseFldr_setFldr.PerformClick()
+                PickInstallFolder(w, target)
                 Assert.Equal(target & "\MelroLia Pack BETA", w.dirLbl_setFldr.Text)
                 w.btn_setFldr_Next.PerformClick()
                 w.btn_setCnfData_Next.PerformClick()

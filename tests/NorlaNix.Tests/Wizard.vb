@@ -125,6 +125,14 @@ Friend Module Wizard
         w.btn_lic_next.PerformClick()
     End Sub
 
+    ''' <summary>Past the licence and the one CAD found to the folder page, where target is picked.</summary>
+    Sub PickInstallFolder(w As Form2, target As String)
+        AcceptLicence(w)
+        w.btn_oneCAD_Next.PerformClick()
+        Answer = Function(f) PickFolder(f, target)
+        w.btn_ChoseFldr_setFldr.PerformClick()
+    End Sub
+
     Function Page(w As Form2) As String
         Return w.mainTabLabel.SelectedTab.Name
     End Function
