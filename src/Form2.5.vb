@@ -100,8 +100,8 @@ Partial Public Class Form2
         If dlg.ShowDialog = DialogResult.OK Then    'etap 1 = Wybieranie głownego folderu
             chosenFldr = dlg.SelectedPath
             ' Option Compare Text makes this match case-insensitive. A picked folder already named
-            ' like the target is not nested a second time.
-            If Path.GetFileName(chosenFldr) = newFldrName Then
+            ' like the target is not nested a second time; in rebound mode it is taken as picked.
+            If Path.GetFileName(chosenFldr) = newFldrName Or newFldrName = "" Then
                 dirLbl_setFldr.Text = Replace(chosenFldr, "\\", "\")
             Else
                 ' Collapses the double backslash left when a drive root is picked, e.g. "C:\" &

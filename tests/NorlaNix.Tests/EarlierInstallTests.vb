@@ -117,6 +117,38 @@ Public Class EarlierInstallTests
     End Sub
 
     <Fact>
+    Public Sub UpdateAfterRebindingBacksUpTheFolderInPlace()
+        Run("3", NewPackage(),
+            Sub(w)
+                AcceptLicence(w)
+                ClickOn(w.lbl_bindToCad_ChoseAction)
+                w.btn_ChoseAction_Next.PerformClick()
+                w.btn_oneCAD_Next.PerformClick()
+                Answer = Function(f) PickFolder(f, pack)
+                w.btn_ChoseFldr_setFldr.PerformClick()
+                w.btn_setFldr_Next.PerformClick()
+                w.cb_WarAn_choosePack.Checked = True
+                w.cb_GeekOn_choosePack.Checked = True
+                w.btn_choosePack_Next.PerformClick()
+                w.btn_Confirm_Next.PerformClick()
+                Assert.Equal("TabAddExtApps", Page(w))
+            End Sub)
+        Answer = Nothing
+        Run("3", NewPackage(),
+            Sub(w)
+                AcceptLicence(w)
+                Assert.True(w.rb_updateMelroLia_choseAction.Checked)
+                w.btn_ChoseAction_Next.PerformClick()
+                w.btn_Confirm_Next.PerformClick()
+                Assert.Equal("TabAddExtApps", Page(w))
+            End Sub)
+        Assert.True(File.Exists(Path.Combine(Assert.Single(Backups(pack)), "GekOn", "GekOn.lsp")))
+        Assert.False(Directory.Exists(Path.Combine(target, "_test")))
+        Assert.True(File.Exists(Installed("GekOn", "GekOn.lsp")))
+        Assert.Equal(pack, CStr(Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\MelroLia", "InstallPath", Nothing)))
+    End Sub
+
+    <Fact>
     Public Sub UpdateIsGreyedWhenAModuleCannotBeFound()
         File.Delete(Installed("GekOn", "konfig", "GekOn-Config.txt"))
         Run("3", NewPackage(),
