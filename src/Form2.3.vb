@@ -324,8 +324,8 @@ Partial Public Class Form2
             pathZrejestr = IO.Path.GetDirectoryName(pathZrejestr)
           End If
           ' Collapses a doubled separator, e.g. a root "D:\" gives "D:\\AidCADout", which becomes
-          ' "D:\AidCADout".
-          lbl_fldrPath_setCnfData.Text = Replace(pathZrejestr + "\AidCADout", "\\", "\")
+          ' "D:\AidCADout". The first character is kept out of it, so a network path keeps its "\\".
+          lbl_fldrPath_setCnfData.Text = Mid(pathZrejestr, 1, 1) + Replace(Mid(pathZrejestr, 2) + "\AidCADout", "\\", "\")
           Call checkIsChosenFldrCorrect(pathZrejestr, "AidCADout", GLBsetCnfFldrPath, GLBsetCnfFldrErrInfo, GLBsetCnfNewFldrName, lbl_errInfo_setCnfData, pb_errPic_setCnfData, lbl_tlo_setCnfData, btn_setCnfData_Next, False)
 
           glbFullCnfFldrPath = lbl_fldrPath_setCnfData.Text
@@ -452,12 +452,15 @@ Partial Public Class Form2
         ElseIf glbIsBetaInstalation <> "" And glbIsMelroLiaToInstall = True Then
           rtb_betaInfo_TabFinish.Visible = True
         End If
-        If isWarAnToInstal And isGeekOnToInstal Then
-          lbl_info1_TabFinish.Text = My.Resources.Statements.String126
-        ElseIf isWarAnToInstal Then
-          lbl_info1_TabFinish.Text = My.Resources.Statements.String55
-        ElseIf isGeekOnToInstal Then
-          lbl_info1_TabFinish.Text = My.Resources.Statements.String54
+        ' The module text follows only an install or a rebinding, so it never hides the failure text.
+        If GLBisMelroLiaToInstall Or GLBisMelroLiaToReBound Then
+          If isWarAnToInstal And isGeekOnToInstal Then
+            lbl_info1_TabFinish.Text = My.Resources.Statements.String126
+          ElseIf isWarAnToInstal Then
+            lbl_info1_TabFinish.Text = My.Resources.Statements.String55
+          ElseIf isGeekOnToInstal Then
+            lbl_info1_TabFinish.Text = My.Resources.Statements.String54
+          End If
         End If
 
         If GLBisMelroLiaToReBound = True Then

@@ -322,22 +322,28 @@ Partial Public Class Form2
                                     If LCase(regKey.Name & subKeyName).Contains("zwcad") Then
                                         '== ZAPIS DO REJESTRU W "HKEY_CURRENT_USER\SOFTWARE\ZWSoft\ZWCAD\2020\Folders"!!!! value = RoamableRootFolder
                                         regSubKey = My.Computer.Registry.GetValue(glbCadCurProfileRegPathArr(glbCadUniqueProduct) & "\Config", "PLOTCONFIGPATH", Nothing)
-                                        regSubKey = System.IO.Path.GetDirectoryName(regSubKey.Trim("\"))
-                                        regSubKey = regSubKey.Trim("\") & "\"
-                                        ' cadCurrProfile carries no hive prefix, so the key is
-                                        ' passed together with Registry.CurrentUser as the root.
-                                        addToRegistry2({cadCurrProfile, "RoamableRootFolder", regSubKey}, "STRING", Microsoft.Win32.Registry.CurrentUser)
+                                        ' Without that value too, the slot stays Nothing, as for
+                                        ' AutoCAD and BricsCAD below.
+                                        If regSubKey IsNot Nothing Then
+                                            regSubKey = System.IO.Path.GetDirectoryName(regSubKey.Trim("\"))
+                                            regSubKey = regSubKey.Trim("\") & "\"
+                                            ' cadCurrProfile carries no hive prefix, so the key is
+                                            ' passed together with Registry.CurrentUser as the root.
+                                            addToRegistry2({cadCurrProfile, "RoamableRootFolder", regSubKey}, "STRING", Microsoft.Win32.Registry.CurrentUser)
+                                        End If
                                     End If
                                     If LCase(regKey.Name & subKeyName).Contains("gstarcad") Then
                                         '== ZAPIS DO REJESTRU W "HKEY_CURRENT_USER\Software\Gstarsoft\GstarCAD\6.6.6\Folders"!!!! value = RoamableRootFolder
                                         regSubKey = My.Computer.Registry.GetValue(glbCadCurProfileRegPathArr(glbCadUniqueProduct) & "\General", "ToolPalettePath", Nothing)
                                         ' For GstarCAD, two parents of ToolPalettePath are taken.
                                         ' For example, "C:\U\G\Support\Palettes\" becomes
-                                        ' "C:\U\G\".
-                                        regSubKey = System.IO.Path.GetDirectoryName(regSubKey.Trim("\"))
-                                        regSubKey = System.IO.Path.GetDirectoryName(regSubKey.Trim("\"))
-                                        regSubKey = regSubKey.Trim("\") & "\"
-                                        addToRegistry2({cadCurrProfile, "RoamableRootFolder", regSubKey}, "STRING", Microsoft.Win32.Registry.CurrentUser)
+                                        ' "C:\U\G\". Without ToolPalettePath the slot stays Nothing.
+                                        If regSubKey IsNot Nothing Then
+                                            regSubKey = System.IO.Path.GetDirectoryName(regSubKey.Trim("\"))
+                                            regSubKey = System.IO.Path.GetDirectoryName(regSubKey.Trim("\"))
+                                            regSubKey = regSubKey.Trim("\") & "\"
+                                            addToRegistry2({cadCurrProfile, "RoamableRootFolder", regSubKey}, "STRING", Microsoft.Win32.Registry.CurrentUser)
+                                        End If
                                     End If
                                 End If
 

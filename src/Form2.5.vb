@@ -58,6 +58,7 @@ Partial Public Class Form2
                     Next
                     rKey.SetValue(regToChangeInfoArr(1), byteArr, RegistryValueKind.Binary)
             End Select
+            rKey.Close()
         Catch ex As Exception
             funRet = ex.Message
         End Try
@@ -102,17 +103,21 @@ Partial Public Class Form2
             ' Option Compare Text makes this match case-insensitive. A picked folder already named
             ' like the target is not nested a second time; in rebound mode it is taken as picked.
             If Path.GetFileName(chosenFldr) = newFldrName Or newFldrName = "" Then
-                dirLbl_setFldr.Text = Replace(chosenFldr, "\\", "\")
+                dirLbl_setFldr.Text = Mid(chosenFldr, 1, 1) & Replace(Mid(chosenFldr, 2), "\\", "\")
             Else
                 ' Collapses the double backslash left when a drive root is picked, e.g. "C:\" &
-                ' "\" & "MelroLia Pack" becomes "C:\MelroLia Pack".
-                dirLbl_setFldr.Text = Replace(chosenFldr & "\" & newFldrName, "\\", "\")
+                ' "\" & "MelroLia Pack" becomes "C:\MelroLia Pack". The first character is kept out
+                ' of it, so a network path "\\server\share" keeps its leading "\\".
+                dirLbl_setFldr.Text = Mid(chosenFldr, 1, 1) & Replace(Mid(chosenFldr, 2) & "\" & newFldrName, "\\", "\")
             End If
             glbFullInstallFldrPath = dirLbl_setFldr.Text
 
             ' In rebound mode the picked folder must contain an oldWarAn or GekOn subfolder. Index
-            ' 0 sets the WarAn flag and index 1 the GeekOn flag.
+            ' 0 sets the WarAn flag and index 1 the GeekOn flag; both are cleared first, so only
+            ' the folder picked last counts.
             If glbIsMelroLiaToReBound = True Then
+                isWarAnToInstal = False
+                isGeekOnToInstal = False
                 Dim oldWarAnModuleToChk() As String = {"oldWarAn", "GekOn"}
                 For i As SByte = 0 To UBound(oldWarAnModuleToChk)
                     If My.Computer.FileSystem.DirectoryExists(chosenFldr & "\" & oldWarAnModuleToChk(i)) Then 'jezeli istnieje taki folder, to:
@@ -342,9 +347,9 @@ Partial Public Class Form2
         acVer = ""
         glbForWhichCadDoInstall = {}
 
-        ' Requires controls cb_cad0_twoCAD through cb_cad6_twoCAD to exist. Find(...)(0) throws if
+        ' Requires controls cb_cad0_twoCAD through cb_cad7_twoCAD to exist. Find(...)(0) throws if
         ' one is missing.
-        For i As Integer = 0 To 6 'Max 7 CADow obslugiwanych
+        For i As Integer = 0 To 7 'Max 8 CADow obslugiwanych
             chechBoxObj = Me.Controls.Find("cb_cad" & CStr(i) & "_twoCAD", True)(0)
             If chechBoxObj.Checked = True Then
                 ' Checkbox position i maps to the CAD index stored in glbCorrCadArr(i).

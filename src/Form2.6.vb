@@ -47,7 +47,7 @@ Partial Public Class Form2
 
         ' Next is enabled as long as at least one version box is checked. Otherwise it is disabled
         ' and the error label is shown.
-        For x = 0 To 6 Step 1
+        For x = 0 To 7 Step 1
             ' The search includes nested containers. Indexing with (0) requires a control with
             ' this name to exist.
             Dim dbg = CType(Me.Controls.Find("cb_cad" & CStr(x) & "_twoCAD", True)(0), CheckBox)
@@ -166,7 +166,7 @@ Partial Public Class Form2
                         ' BricsCAD V12 takes its PC3 files from its own subfolder instead of the
                         ' shared one.
                         If LCase(glbCadProductNameArr(CadItmNum)).Contains("v12") Then copyPcxInAddSoft = "v12bcad\"
-                    Case LCase(glbCadProductNameArr(CadItmNum)).Contains("zwcad") : filterFileExten = "*.pc5" : plotFldrNaz = "zwcad\"
+                    Case LCase(glbCadProductNameArr(CadItmNum)).Contains("zwcad") : filterFileExten = "*.pc5" : plotFldrNaz = "zwcad\" : copyPcxInAddSoft = "zwcad"
                     Case LCase(glbCadProductNameArr(CadItmNum)).Contains("gstarcad") : filterFileExten = "*.pc3" : plotFldrNaz = "gstarcad\" : copyPcxInAddSoft = "gstarcad"
                 End Select
 
@@ -445,7 +445,7 @@ Partial Public Class Form2
         Dim fstStInDed As String
         Dim fstLnInFl As Double
         Dim filePahToRetriv As String()
-        Dim fiStLnAr(1) As String
+        Dim fiStLnAr(0) As String
         Dim fileStrLines As String()
         Dim readedLineText As String
         fSelecPath = "BRAK"

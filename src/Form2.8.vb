@@ -165,7 +165,7 @@ Partial Public Class Form2
             ' DoEvents keeps the form repainting and handling events during the wait, so other
             ' handlers can run inside this call.
             Application.DoEvents()
-        Loop While diff.Seconds > 0
+        Loop While diff.TotalSeconds > 0
 
     End Sub
 

@@ -285,7 +285,7 @@ Partial Public Class Form2
     Private Sub btn_addExtApps_ChoseAction_Click(sender As Object, e As EventArgs) Handles btn_addExtApps_ChoseAction.Click
         Dim dbgArr As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(startInstlerDir, FileIO.SearchOption.SearchAllSubDirectories)
         Dim numPos As Integer = findStrInArr(dbgArr, "MelroLia-extApps-Installer.exe")
-        Dim procErr As String
+        Dim procErr As String = "ok"
 
         If numPos <> -1 Then
             Dim startInstalerMelroLiaTool As Process
@@ -298,7 +298,11 @@ Partial Public Class Form2
                 procErr = ex.Message
             End Try
 
-            If procErr = "ok" Then startInstalerMelroLiaTool.WaitForExit()
+            If procErr = "ok" Then
+                startInstalerMelroLiaTool.WaitForExit()
+            Else
+                MsgBox(procErr, MsgBoxStyle.Critical, My.Resources.Statements.String83)
+            End If
         Else
             MsgBox(My.Resources.Statements.String78, MsgBoxStyle.Critical, My.Resources.Statements.String83)
         End If
@@ -397,7 +401,7 @@ Partial Public Class Form2
         Dim tmpindex As Integer
         Dim onCnfFldrFileArr() As String = File.ReadAllLines(inCnfFilePath, System.Text.Encoding.UTF8)
         Dim inCnfFileArr() As String = File.ReadAllLines(trgtCnfFilePath, System.Text.Encoding.UTF8)
-        Dim vLn() As String, valI, valT, modVerNr As Integer
+        Dim vLn() As String, valI As Integer, valT, modVerNr As Version
 
         For Each varNaz As String In varNazToSetArr
             tmpindex = findStrInArr(onCnfFldrFileArr, varNaz)
@@ -406,11 +410,10 @@ Partial Public Class Form2
                 If inCnfFileArr(CInt(valI - 1)) Like ";;v*.*" Then
                     vLn = acdModuleVer.split(" ")
 
-                    ' Marker and module version are compared as their digits only, e.g. ";;v1.2"
-                    ' gives 12 and "v1.3" gives 13, so the variable line is replaced because 12 <
-                    ' 13.
-                    valT = CInt(Regex.Replace(inCnfFileArr(CInt(valI - 1)), "[;v.]", String.Empty))
-                    modVerNr = CInt(Regex.Replace(vLn(0), "[;v.]", String.Empty))
+                    ' Marker and module version are compared as versions, e.g. ";;v1.2" gives 1.2
+                    ' and "v1.10" gives 1.10, so the variable line is replaced because 1.2 < 1.10.
+                    valT = New Version(Regex.Replace(inCnfFileArr(CInt(valI - 1)), "[;v]", String.Empty))
+                    modVerNr = New Version(Regex.Replace(vLn(0), "[;v]", String.Empty))
 
                     If valT < modVerNr Then inCnfFileArr(CInt(valI)) = onCnfFldrFileArr(CInt(tmpindex))
                 Else

@@ -84,6 +84,21 @@ Public Class CadTests
     End Sub
 
     <Fact>
+    Public Sub ProfilesWithoutTheValuesOfTheUserFolderAreStillFound()
+        RegisterCad("AutoCAD", "2020", cads)
+        RegisterCad("ZWCAD", "2021", cads)
+        RegisterCad("GstarCAD", "2021", cads)
+        Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ZWSoft\ZWCAD\2021\en-US\Profiles\Default\Config", True).DeleteValue("PLOTCONFIGPATH")
+        Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Gstarsoft\GstarCAD\2021\en-US\Profiles\Default\General", True).DeleteValue("ToolPalettePath")
+        Run("1", NewPackage(),
+            Sub(w)
+                AcceptLicence(w)
+                Assert.Equal("TabTwoCAD", Page(w))
+                Assert.Equal({"AutoCAD 2020", "GstarCAD 2021", "ZWCAD 2021"}, {w.lbl_cad0_twoCAD.Text, w.lbl_cad1_twoCAD.Text, w.lbl_cad2_twoCAD.Text}.OrderBy(Function(s) s))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SeveralCadsAreListedAndTheCheckedOnesTaken()
         For Each v As String In {"2018", "2019", "2020", "2021"}
             RegisterCad("AutoCAD", v, cads)
@@ -114,6 +129,8 @@ Public Class CadTests
                 Assert.False(w.cb_cad6_twoCAD.Checked)
                 Assert.False(w.btn_twoCAD_Next.Enabled)
                 Assert.True(w.rtb_errInfo_twoCAD.Visible)
+                w.cb_cad7_twoCAD.Checked = True
+                Assert.True(w.btn_twoCAD_Next.Enabled)
 
                 ClickOn(w.lbl_cad0_twoCAD)
                 ClickOn(w.lbl_cad5_twoCAD)
@@ -123,7 +140,7 @@ Public Class CadTests
                 Assert.Equal("TabConfirm", Page(w))
                 Dim listed As String = w.rtb_treeView_Confirm.Text
                 For n As Integer = 0 To 7
-                    Assert.Equal(n = 0 OrElse n = 5, listed.Contains(vbTab & names(n)))
+                    Assert.Equal(n = 0 OrElse n = 5 OrElse n = 7, listed.Contains(vbTab & names(n)))
                 Next
             End Sub)
     End Sub

@@ -102,6 +102,12 @@ Public Class EarlierInstallTests
                 Answer = Function(f) PickFolder(f, pack)
                 w.btn_ChoseFldr_setFldr.PerformClick()
                 Assert.True(w.btn_setFldr_Next.Enabled)
+                ' A folder without the modules, picked after the install folder, is refused again.
+                Answer = Function(f) PickFolder(f, cads)
+                w.btn_ChoseFldr_setFldr.PerformClick()
+                Assert.False(w.btn_setFldr_Next.Enabled)
+                Answer = Function(f) PickFolder(f, pack)
+                w.btn_ChoseFldr_setFldr.PerformClick()
                 w.btn_setFldr_Next.PerformClick()
                 w.cb_WarAn_choosePack.Checked = True
                 w.cb_GeekOn_choosePack.Checked = True
