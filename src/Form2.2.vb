@@ -1,6 +1,0 @@
-Imports System.Threading
-
-Partial Public Class Form2
-    Inherits Form
-
-End Class
