@@ -50,11 +50,9 @@ Partial Public Class Form2
                     ' 255}. A "0x" prefix or a value above FF makes Byte.Parse throw, and the
                     ' message is returned.
                     Dim byteValArr As String() = Split(regToChangeInfoArr(2), ",")
-                    Dim byteVal As Byte
                     Dim byteArr(byteValArr.Length - 1) As Byte
                     For i As Integer = 0 To byteValArr.Length - 1
-                        byteVal = [Byte].Parse(byteValArr(i), Globalization.NumberStyles.AllowHexSpecifier) 'zapisanie danych w hex
-                        byteArr(i) = byteVal
+                        byteArr(i) = [Byte].Parse(byteValArr(i), Globalization.NumberStyles.AllowHexSpecifier) 'zapisanie danych w hex
                     Next
                     rKey.SetValue(regToChangeInfoArr(1), byteArr, RegistryValueKind.Binary)
             End Select
@@ -118,13 +116,12 @@ Partial Public Class Form2
             If glbIsMelroLiaToReBound = True Then
                 isWarAnToInstal = False
                 isGeekOnToInstal = False
-                Dim oldWarAnModuleToChk() As String = {"oldWarAn", "GekOn"}
-                For i As SByte = 0 To UBound(oldWarAnModuleToChk)
-                    If My.Computer.FileSystem.DirectoryExists(chosenFldr & "\" & oldWarAnModuleToChk(i)) Then 'jezeli istnieje taki folder, to:
-                        Dim whichIns As Boolean = True
-                        If whichIns = CBool(i = 0) Then 'jezeli jest to nazwa, co do ktorej ustalono ze oznacza WarAn'a (tzn oldWarAn), to:
+                Dim moduleFldrNazArr() As String = {"oldWarAn", "GekOn"}
+                For i As SByte = 0 To UBound(moduleFldrNazArr)
+                    If My.Computer.FileSystem.DirectoryExists(chosenFldr & "\" & moduleFldrNazArr(i)) Then 'jezeli istnieje taki folder, to:
+                        If i = 0 Then 'jezeli jest to nazwa, co do ktorej ustalono ze oznacza WarAn'a (tzn oldWarAn), to:
                             isWarAnToInstal = True
-                        ElseIf whichIns = CBool(i = 1) Then
+                        ElseIf i = 1 Then
                             isGeekOnToInstal = True
                         End If
                     End If
@@ -273,7 +270,7 @@ Partial Public Class Form2
         If glbCadProductNameArr Is Nothing Then  'Pozwala obsłużyć: kiedy zostalo wywołane szukanie CADow, a kiedy nie 
             ' Truncates the tab order after the licence tab before new tabs are appended.
             glbTabOrderSelectArr = cutEndOfArr(glbTabOrderSelectArr, "Tab_1_Lic") 'reboot tabow do skryptow do momentu akceptacji licencji
-            checkAngGetAllCad() ' sprawdza, jakie CADy są w systemie i jakie ich wersje(produkty) obsługuje
+            checkAndGetAllCad() ' sprawdza, jakie CADy są w systemie i jakie ich wersje(produkty) obsługuje
             ' Stays Nothing when no supported CAD was found, which leads to the no-CAD error tab.
             If TypeOf (glbCadProductNameArr) Is Array Then 'czy w ogóle jakiś CAD jest
                 setCorrectCadArr(New String() {"LT", "ZWCAD 2017"})  'ustawia, jakie CADy mogą być instalowane

@@ -50,8 +50,7 @@ Partial Public Class Form2
         For x = 0 To 7 Step 1
             ' The search includes nested containers. Indexing with (0) requires a control with
             ' this name to exist.
-            Dim dbg = CType(Me.Controls.Find("cb_cad" & CStr(x) & "_twoCAD", True)(0), CheckBox)
-            If dbg.Checked Then cntr += 1
+            If CType(Me.Controls.Find("cb_cad" & CStr(x) & "_twoCAD", True)(0), CheckBox).Checked Then cntr += 1
         Next
 
         If cntr > 0 Then
@@ -83,8 +82,6 @@ Partial Public Class Form2
         Dim CadItmNum As SByte
 
         Const backSlash As String = "\"
-
-        Dim cbStatusVal As Boolean
 
         '---- zmiana kodowania katalogów z SINGLE BACKSLASH na DOUBLE BACKSLASH:
         Dim glbFullCnfFldrPathDBS As String = Replace(glbFullCnfFldrPath, backSlash, "\\")
@@ -121,7 +118,7 @@ Partial Public Class Form2
         addToRegistry2({GLBverRegPathLst(0), GLBverRegPathLst(3), glbFullCnfFldrPath}, "STRING", Microsoft.Win32.Registry.CurrentUser)    '<<---------  ZAPIS DO REJESTRU -------------------------------
         ' Any non-empty glbIsBetaInstalation selects value-name index 5 instead of 2. The same
         ' index is reused for the WarAn and GekOn install folder entries further down.
-        Dim instMainReestrFldrNo As SByte = 2 : If glbIsBetaInstalation = ("") = False Then instMainReestrFldrNo = 5
+        Dim instMainReestrFldrNo As SByte = 2 : If glbIsBetaInstalation <> "" Then instMainReestrFldrNo = 5
 
         addToRegistry2({GLBverRegPathLst(0), GLBverRegPathLst(instMainReestrFldrNo), glbFullInstallFldrPath}, "STRING", Microsoft.Win32.Registry.CurrentUser)    '<<---------  ZAPIS DO REJESTRU -------------------------------
         ' This value starts as the number of selected CADs (1 + UBound, e.g. three selected give
@@ -149,17 +146,14 @@ Partial Public Class Form2
 
             If plotDirAcLick = "AccessOk" Then
 
-                cbStatusVal = True
-
                 '--- ustalanie rodzaju CADa i w związku z tym nazwy folderu z plikami PC3/PC5 dla danej wersji CADa:
                 Dim filterFileExten As String
                 Dim plotFldrNaz As String
                 Dim copyPcxInAddSoft As String = ""
 
-                ' cbStatusVal is always True at this point, so each Case is tested as a condition
-                ' and the first name test that holds is taken. The order of the branches therefore
-                ' decides which one wins.
-                Select Case cbStatusVal
+                ' The first name test that holds is taken, so the order of the branches decides
+                ' which one wins.
+                Select Case True
                     Case LCase(glbCadProductNameArr(CadItmNum)).Contains("autocad") : filterFileExten = "*.pc3" : plotFldrNaz = "acad\" : copyPcxInAddSoft = "a+bcad"
                     Case LCase(glbCadProductNameArr(CadItmNum)).Contains("bricscad")
                         filterFileExten = "*.pc3" : plotFldrNaz = "" : copyPcxInAddSoft = "a+bcad"

@@ -30,7 +30,7 @@ Partial Public Class Form2
     ''' matching "cad.exe". Products are appended in the order of searchedCadList and then in the
     ''' order of their subkeys.
     ''' </summary>
-    Private Sub checkAngGetAllCad()
+    Private Sub checkAndGetAllCad()
         Dim cadCurrProfile As String
 
         Dim currSubPathArr() As String

@@ -247,15 +247,13 @@ Partial Public Class Form2
         ' Output is written only when the debug trigger is set and a Form1 is open.
         If glbShowDebugFrmTrg = True And Application.OpenForms.OfType(Of Form1)().Any() Then
             Dim pom0 As String = ""
-            Dim pom As String
             ' Arrays are written one element per line, with the index in brackets.
             If TypeOf (strToAdd) Is Array Then
                 For i = 0 To UBound(strToAdd)
-                    pom = objToStrConrter(strToAdd(i))
-                    pom0 = pom0 & vbTab & "[" & i & "]: " & pom & vbCrLf
+                    pom0 = pom0 & vbTab & "[" & i & "]: " & objToStrConverter(strToAdd(i)) & vbCrLf
                 Next
             Else
-                pom0 = objToStrConrter(strToAdd)
+                pom0 = objToStrConverter(strToAdd)
             End If
 
             dbgForm.rtb_Debug.AppendText(vbCrLf & pom0)
@@ -264,15 +262,15 @@ Partial Public Class Form2
 
     End Sub
 
-    Public Function objToStrConrter(objVal) As String
-        objToStrConrter = CStr(objVal)
+    Public Function objToStrConverter(objVal) As String
+        objToStrConverter = CStr(objVal)
         Select Case True
             ' Nothing is tested first because CStr(Nothing) also gives "", which would match the
             ' empty-string case.
             Case objVal Is Nothing
-                objToStrConrter = "NOTHING"
+                objToStrConverter = "NOTHING"
             Case CStr(objVal) = ""
-                objToStrConrter = "PUSTY STR"
+                objToStrConverter = "PUSTY STR"
         End Select
 
     End Function
@@ -283,8 +281,8 @@ Partial Public Class Form2
     End Sub
 
     Private Sub btn_addExtApps_ChoseAction_Click(sender As Object, e As EventArgs) Handles btn_addExtApps_ChoseAction.Click
-        Dim dbgArr As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(startInstlerDir, FileIO.SearchOption.SearchAllSubDirectories)
-        Dim numPos As Integer = findStrInArr(dbgArr, "MelroLia-extApps-Installer.exe")
+        Dim instlerDirFiles As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(startInstlerDir, FileIO.SearchOption.SearchAllSubDirectories)
+        Dim numPos As Integer = findStrInArr(instlerDirFiles, "MelroLia-extApps-Installer.exe")
         Dim procErr As String = "ok"
 
         If numPos <> -1 Then
@@ -293,7 +291,7 @@ Partial Public Class Form2
             If My.User.IsInRole(ApplicationServices.BuiltInRole.Administrator) = False Then MsgBox(My.Resources.Statements.String84, MsgBoxStyle.Critical, My.Resources.Statements.String98)
             Try
                 ' The chosen interface language is passed to the installer as its command line.
-                startInstalerMelroLiaTool = Process.Start(dbgArr(numPos), glbLanguage)
+                startInstalerMelroLiaTool = Process.Start(instlerDirFiles(numPos), glbLanguage)
             Catch ex As Exception
                 procErr = ex.Message
             End Try

@@ -235,7 +235,7 @@ Partial Public Class Form2
         Dim reinstalMelroLiaName As String = "MelroLia Pack" + glbIsBetaInstalation
         ' Rebinding does not need a new folder, so Next starts disabled and the reinstall name is
         ' left empty.
-        If (GLBisMelroLiaToReBound = True) Then
+        If (glbIsMelroLiaToReBound = True) Then
           lbl_info1_setFldr.Text = My.Resources.Statements.String31
           isEnableNext = False
           reinstalMelroLiaName = ""
@@ -247,7 +247,7 @@ Partial Public Class Form2
         If Not IsNothing(GLBinstallFldrPath) Then 'wybrano i/lub zainstalowano
           btn_setFldr_Next.Enabled = True
         Else 'jeżeli wczesniej nie istaniał wybór i/lub nie został zainstalowany
-          If GLBisMelroLiaToReBound = True Then 'co nie powinno nastapic - dla tego montaz info bladu
+          If glbIsMelroLiaToReBound = True Then 'co nie powinno nastapic - dla tego montaz info bladu
             dirLbl_setFldr.Text = My.Resources.Statements.String32
           Else
             If (glbPrevInstalInfo(1) + glbPrevInstalInfo(2)) = 0 Then
@@ -352,7 +352,7 @@ Partial Public Class Form2
         rtb_treeView_Confirm.Text = My.Resources.Statements.String34 + vbNewLine + vbNewLine
         Dim textLvl0 As Integer = rtb_treeView_Confirm.Text.Length
         Dim textLvl As Integer = textLvl0
-        If (GLBisMelroLiaToReBound = True) Then
+        If (glbIsMelroLiaToReBound = True) Then
           rtb_treeView_Confirm.Text += My.Resources.Statements.String35 + acVer + vbNewLine
           rtb_treeView_Confirm.Text += vbNewLine & vbNewLine
         End If
@@ -434,18 +434,16 @@ Partial Public Class Form2
         btn_TabFinish_END_no_restart.Text = My.Resources.Statements.String94
         rtb_main_TabFinish.ForeColor = Color.White
         lbl_info2_TabFinish.Text = ""
-        ' VB identifiers are case-insensitive, so glbIsMelroLiaToInstall and
-        ' GLBisMelroLiaToInstall here and below are the same variable.
         If glbIsMelroLiaToInstall Then 'właśnie instalowano
           rtb_main_TabFinish.Text = My.Resources.Statements.String44
           lbl_info2_TabFinish.Text = My.Resources.Statements.String45
           For FWhCaD = 0 To UBound(glbForWhichCadDoInstall)
-            lbl_info2_TabFinish.Text += vbNewLine & "  " + "•" + " " + (glbCadProductNameArr)(CInt(glbForWhichCadDoInstall(FWhCaD)))
+            lbl_info2_TabFinish.Text += vbNewLine & "  " + "•" + " " + glbCadProductNameArr(glbForWhichCadDoInstall(FWhCaD))
           Next
           lbl_info2_TabFinish.Text += vbNewLine + My.Resources.Statements.String46 + vbNewLine + My.Resources.Statements.String47 + vbNewLine + vbNewLine + My.Resources.Statements.String48
         End If
         'jeżeli nie zainstalowano   i NIe przebindowano to błąd
-        If GLBisMelroLiaToInstall = False And GLBisMelroLiaToReBound = False Then
+        If glbIsMelroLiaToInstall = False And glbIsMelroLiaToReBound = False Then
           rtb_main_TabFinish.Text = My.Resources.Statements.String49
           lbl_info1_TabFinish.Text = My.Resources.Statements.String50
           lbl_info2_TabFinish.Text = My.Resources.Statements.String51 + vbNewLine + My.Resources.Statements.String52 + vbNewLine + vbNewLine + My.Resources.Statements.String53
@@ -453,7 +451,7 @@ Partial Public Class Form2
           rtb_betaInfo_TabFinish.Visible = True
         End If
         ' The module text follows only an install or a rebinding, so it never hides the failure text.
-        If GLBisMelroLiaToInstall Or GLBisMelroLiaToReBound Then
+        If glbIsMelroLiaToInstall Or glbIsMelroLiaToReBound Then
           If isWarAnToInstal And isGeekOnToInstal Then
             lbl_info1_TabFinish.Text = My.Resources.Statements.String126
           ElseIf isWarAnToInstal Then
@@ -463,7 +461,7 @@ Partial Public Class Form2
           End If
         End If
 
-        If GLBisMelroLiaToReBound = True Then
+        If glbIsMelroLiaToReBound = True Then
           rtb_main_TabFinish.Text = My.Resources.Statements.String56 + acVer + "em."
           lbl_info2_TabFinish.Text = My.Resources.Statements.String57 + acVer + My.Resources.Statements.String58 + vbNewLine + My.Resources.Statements.String59 + vbNewLine + vbNewLine + My.Resources.Statements.String60
         End If
