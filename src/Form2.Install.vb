@@ -4,9 +4,6 @@ Option Explicit On
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 
-    '+++ init vars   ******************************************************************************************************************************************
-
-
     '+++ ekran nr 3   *******************************************************************************************************************************
 
     '-- jeśli wybrano zmianę stron sprawdza że jest zaznaczona co najmniej jedna wersja CADa 
